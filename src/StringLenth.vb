@@ -5,13 +5,14 @@ Module StringLenth
     ''' neighbouring characters.
     ''' </summary>
     Public Function Moji_Wide(ByVal strMoji As String, ByVal strWide As String, ByVal dblKankaku As Double) As Double
+        Dim dblWide As Double = Val(strWide)
         Dim dblLenth As Double
         For i As Integer = 0 To strMoji.Length - 1
             Dim intCode As Integer = AscW(strMoji.Chars(i))
             If intCode < &H80 Or (intCode >= &HFF61 And intCode <= &HFF9F) Then '半角
-                dblLenth += Val(strWide) / 2
+                dblLenth += dblWide / 2
             Else
-                dblLenth += Val(strWide)
+                dblLenth += dblWide
             End If
             If i > 0 Then dblLenth += dblKankaku '文字間隔
         Next
