@@ -151,10 +151,12 @@ Public Class Form1
                                         If blnDefaults_Get Then 'defaults情報を含む場合
                                             strMojiType = Microsoft.VisualBasic.Mid(strLine, 3, 1)
                                         Else
-                                            strHcw(0) = cn0(0)
-                                            strHch(0) = cn0(1)
-                                            strHcd(0) = cn0(2)
-                                            strHcc(0) = cn0(3)
+                                            If UBound(cn0) >= 3 Then '大きさを含む場合
+                                                strHcw(0) = cn0(0)
+                                                strHch(0) = cn0(1)
+                                                strHcd(0) = cn0(2)
+                                                strHcc(0) = cn0(3)
+                                            End If
                                             strDefMojiType = Microsoft.VisualBasic.Mid(strLine, 3, 1)
                                         End If
                                     Case Else
@@ -523,7 +525,7 @@ Public Class Form1
         ElseIf ComboBox4.SelectedIndex = -1 Then
             intErrorNo = 1
             ComboBox4.Focus()
-        ElseIf Val(ComboBox11.Text) > 180 And Val(ComboBox11.Text) < -180 Then
+        ElseIf Val(ComboBox11.Text) > 180 Or Val(ComboBox11.Text) < -180 Then
             intErrorNo = 3
             ComboBox11.Focus()
         Else

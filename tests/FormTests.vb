@@ -8,15 +8,15 @@ Public Class FormTests
     Private ReadOnly strHome As String = Directory.GetCurrentDirectory()
 
     ''' <summary>
-    ''' Writing group 1 has scale 2 and text type 3 is 3 wide with spacing 0.5. The hp lines carry
-    ''' doubled spaces, as the CAD's can.
+    ''' Writing group 1 has scale 2 and text type 3 is 3 wide with spacing 0.5. The CAD's current
+    ''' text type is 0, a bare cn0 line. The hp lines carry doubled spaces, as the CAD's can.
     ''' </summary>
     Private Function Start(x1 As Double, y1 As Double, x2 As Double, y2 As Double) As Form1
         Directory.CreateDirectory(strFolder)
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "curtain_box.dat"), Path.Combine(strFolder, "curtain_box.dat"), True)
         File.WriteAllLines(Path.Combine(strFolder, "jwc_temp.txt"), {"hs 1 2 1 1 1 1 1 1 1 1 1 1 1 1 1 1",
             "hcw 2 2.5 3 4 5 6 7 8 9 10", "hch 2 2.5 3 4 5 6 7 8 9 10", "hcd 0 0 0.5 0.5 0.5 0.5 0.5 0.5 0.5 0.5",
-            "lg1", "hp1  " & x1 & "  " & y1, "hp2  " & x2 & "  " & y2})
+            "cn0", "lg1", "hp1  " & x1 & "  " & y1, "hp2  " & x2 & "  " & y2})
         Directory.SetCurrentDirectory(strFolder)
         Dim form As New Form1
         form.Show()
