@@ -462,18 +462,18 @@ Public Class Form1
         If Not TextBox6.Text = "" Then 'あり
             strWriteBuff.Append("cc4" & vbCrLf)    '縦 横 比１ｖ
             strWriteBuff.Append("cn" & ComboBox3.SelectedIndex + 1 & vbCrLf) 'chコマンドの前に必要となる。
-            Dim dblTyokuryutenX As Double, dblTyokuryutenY As Double, intDirection_Sign As Double
+            Dim dblTyokuryutenX As Double, dblTyokuryutenY As Double, dblDirection_Sign As Double
             ' Index -1 (no selection) is treated like 0. Index 1 flips the text vector.
             Select Case ComboBox11.SelectedIndex
                 Case -1, 0
-                    intDirection_Sign = 1
+                    dblDirection_Sign = 1
                 Case 1
-                    intDirection_Sign = -1
+                    dblDirection_Sign = -1
             End Select
             ' The x and y parts share one length and split it by cos and sin of the line angle. At
             ' 90° the x part is near 0 and the y part carries it all.
-            dblTyokuryutenX = dblMagnification * StringLenth.Moji_Wide(TextBox6.Text, strHcw(Val(strDefMojiType)), Val(strHcd(strDefMojiType))) * Math.Cos(dblS_mojiten_Angle * dblPai / 180) / 2 * intDirection_Sign
-            dblTyokuryutenY = dblMagnification * StringLenth.Moji_Wide(TextBox6.Text, strHcw(Val(strDefMojiType)), Val(strHcd(strDefMojiType))) * Math.Sin(dblS_mojiten_Angle * dblPai / 180) / 2 * intDirection_Sign
+            dblTyokuryutenX = dblMagnification * StringLenth.Moji_Wide(TextBox6.Text, strHcw(Val(strDefMojiType)), Val(strHcd(strDefMojiType))) * Math.Cos(dblS_mojiten_Angle * dblPai / 180) / 2 * dblDirection_Sign
+            dblTyokuryutenY = dblMagnification * StringLenth.Moji_Wide(TextBox6.Text, strHcw(Val(strDefMojiType)), Val(strHcd(strDefMojiType))) * Math.Sin(dblS_mojiten_Angle * dblPai / 180) / 2 * dblDirection_Sign
             ' The label text follows a double quote on the same line.
             strWriteBuff.Append("ch " & dblMojitenX & " " & dblMojitenY & " " & dblTyokuryutenX & " " & dblTyokuryutenY & " " & """" & TextBox6.Text & vbCrLf) '文字 
         End If
