@@ -240,8 +240,8 @@ Public Class Form1
                                     intGlayProtect(f) = Microsoft.VisualBasic.Left(strLine, 5)
                                 End If
                             Case "ly"
-                                Dim strCom4 As String = Microsoft.VisualBasic.Left(strLine, 3)
-                                If strCom4 = "lyn" Then
+                                Dim strCom3 As String = Microsoft.VisualBasic.Left(strLine, 3)
+                                If strCom3 = "lyn" Then
                                     strLayName(f, t) = Microsoft.VisualBasic.Left(strLine, 4)
                                 Else
                                     t = Microsoft.VisualBasic.Mid(strLine, 3, 1)
